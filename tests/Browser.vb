@@ -5,6 +5,7 @@ Imports Npgsql
 Public Class Browser
     Public Const Site As String = "http://127.0.0.1:8080/"
     Public Const PagePath As String = "EMR/DentalOrderingMaster.aspx"
+    Public Shared ReadOnly SiteDir As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "site"))
     Private ReadOnly client As HttpClient
     Public Html As String
 
@@ -47,7 +48,7 @@ Public Class Browser
         For Each f In form
             content.Add(New StringContent(f.Value), f.Key)
         Next
-        content.Add(New ByteArrayContent(If(file, New Byte() {})), "ImageUpload", If(fileName, ""))
+        If file IsNot Nothing Then content.Add(New ByteArrayContent(file), "ImageUpload", fileName)
         Dim response As HttpResponseMessage = client.PostAsync(PagePath, content).Result
         Html = response.Content.ReadAsStringAsync().Result
         Assert.Equal(HttpStatusCode.OK, response.StatusCode)
@@ -60,7 +61,7 @@ Public Class Browser
     End Function
 
     Public Function Post(ByVal path As String, ByVal json As String) As String
-        Return client.PostAsync(path, New StringContent(json, Text.Encoding.UTF8, "application/json")).Result.Content.ReadAsStringAsync().Result
+        Return Regex.Unescape(client.PostAsync(path, New StringContent(json, Text.Encoding.UTF8, "application/json")).Result.Content.ReadAsStringAsync().Result)
     End Function
 
     ''' <summary>The value of a field of the page, by name.</summary>
