@@ -148,6 +148,7 @@ Partial Class EMR_DentalOrderingMaster
                     End If
                     cnt2 = Nothing
                     If objDOBLL.InsertDentalItems(objDOdto) Then
+                        row("PD_SLNO") = objDOdto.ToothSlno
                         dt.AcceptChanges()
                     Else
                         Exit Sub

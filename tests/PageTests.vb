@@ -154,15 +154,23 @@ Public Class PageTests
     Public Sub EditingAnItemUpdatesItInsteadOfAddingOne()
         Dim b As New Browser()
         Dim code As String = SaveTooth(b, NewName("Molar"), "19", "1,1,2,2")
-        Dim slno As String = AddItemBySql(code, "Crown", "2,2,3,3")
         b.PostBack("btnDummy", "hdnToothDesc", code)
-        b.PostBack("RptrDentDetailsEntry$ctl01$BtnEdit")
         Dim f As String = Footer(b)
+        b.PostBack(f & "imgAdd", "txtCoords", "3,3", f & "txtItemDetails", "Crown", f & "txtItemAlias", "CR")
+        b.PostBack("RptrDentDetailsEntry$ctl01$BtnEdit")
+        f = Footer(b)
         Assert.Equal("Crown", b.Value(f & "txtItemDetails"))
-        Assert.Equal(slno, b.Value(f & "hidFootItem"))
         b.PostBack(f & "imgAdd", f & "txtItemDetails", "Cusp", "txtCoords", "6,6")
-        Dim rows As DataTable = Browser.Query("SELECT pd_slno, item FROM dental_item WHERE pd_code = @p0", Integer.Parse(code))
-        Assert.Equal({Integer.Parse(slno), "Cusp"}, rows.Rows.Cast(Of DataRow).Single().ItemArray)
+        Assert.Equal({"Cusp"}, Browser.Query("SELECT item FROM dental_item WHERE pd_code = @p0", Integer.Parse(code)).Rows.Cast(Of DataRow).Select(Function(r) r(0)))
+        Assert.Matches("Cusp\s*</td>", b.Html)
+        Assert.DoesNotMatch("Crown\s*</td>", b.Html)
+    End Sub
+
+    <Fact>
+    Public Sub AFailingSaveIsWrittenToTheSiteLogFile()
+        Dim b As New Browser()
+        b.PostBack("btnRadDetSave", "txtToothDesc", New String("x"c, 300), "txtToothNo", "22", "txtCoords", "1,1,2,2")
+        Assert.Contains("Method : SaveDentalDetails , Exception: ", IO.File.ReadAllText(Browser.SiteDir & "/Log/ErrorLog.txt"))
     End Sub
 
     <Fact>

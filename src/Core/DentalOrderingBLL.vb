@@ -39,11 +39,12 @@ Namespace Cylaza.Sysatro.CAS.Core
             Return Db.Query("SELECT pd_slno, pd_code, item, itemalias, status, coords FROM dental_item WHERE pd_code::text = @p0 ORDER BY pd_slno", toothCode)
         End Function
 
-        ''' <summary>Stores a new item of the tooth when ToothSlno is 0, else updates that item.</summary>
+        ''' <summary>Stores a new item of the tooth when ToothSlno is 0 and sets ToothSlno to its number, else updates that item.</summary>
         Public Function InsertDentalItems(ByVal dto As DentalOrderingDto) As Boolean
             If dto.ToothSlno = 0 Then
-                Return Db.Execute("INSERT INTO dental_item (pd_code, item, itemalias, status, coords, updated_by) VALUES (CAST(@p0 AS integer), @p1, @p2, @p3, @p4, @p5)",
-                                  dto.PDCode, dto.ItemDesc, dto.ItemAlias, dto.ItemStatus, dto.ItemCoords, dto.User) > 0
+                dto.ToothSlno = Db.Query("INSERT INTO dental_item (pd_code, item, itemalias, status, coords, updated_by) VALUES (CAST(@p0 AS integer), @p1, @p2, @p3, @p4, @p5) RETURNING pd_slno",
+                                         dto.PDCode, dto.ItemDesc, dto.ItemAlias, dto.ItemStatus, dto.ItemCoords, dto.User).Rows(0)(0)
+                Return True
             End If
             Return Db.Execute("UPDATE dental_item SET pd_code = CAST(@p0 AS integer), item = @p1, itemalias = @p2, status = @p3, coords = @p4, updated_by = @p5 WHERE pd_slno = @p6",
                               dto.PDCode, dto.ItemDesc, dto.ItemAlias, dto.ItemStatus, dto.ItemCoords, dto.User, dto.ToothSlno) > 0
