@@ -12,6 +12,7 @@ export MONO_IOMAP=all
 build() {
   dotnet build -nologo -v q src/App.vbproj
   dotnet build -nologo -v q stubs/Stubs.vbproj
+  npm install --prefix site --no-audit --no-fund --silent
   mkdir -p site/Documents/Temp
 }
 
@@ -49,7 +50,7 @@ http {
   server {
     listen 127.0.0.1:8080;
     root $top/site;
-    location ~ \.aspx(/|\$) {
+    location ~ \.(aspx|axd)(/|\$) {
       include /etc/nginx/fastcgi_params;
       fastcgi_param PATH_INFO "";
       fastcgi_param SCRIPT_FILENAME \$document_root\$fastcgi_script_name;

@@ -641,6 +641,10 @@ Namespace ASP
             parser.AddParsedSubObject(activeItem)
             Dim inactiveItem As ListItem = __BuildControl__control34()
             parser.AddParsedSubObject(inactiveItem)
+            ' Mono's HtmlSelect empties its items when the grid binds it without a data source: bind it to them.
+            ctrl.DataSource = New ListItem() {activeItem, inactiveItem}
+            ctrl.DataTextField = "Text"
+            ctrl.DataValueField = "Value"
             Return ctrl
         End Function
 
