@@ -71,7 +71,9 @@ CONF
 stop() {
   [ -f "$run/nginx.pid" ] && nginx -c "$run/nginx.conf" -s stop 2>/dev/null || true
   for p in mono ftp; do
-    [ -f "$run/$p.pid" ] && kill "$(cat "$run/$p.pid")" 2>/dev/null || true
+    if [ -f "$run/$p.pid" ]; then
+      kill "$(cat "$run/$p.pid")" 2>/dev/null && timeout 15 tail --pid="$(cat "$run/$p.pid")" -f /dev/null || true
+    fi
     rm -f "$run/$p.pid"
   done
   return 0
@@ -89,7 +91,12 @@ case "${1:-}" in
     dotnet build -nologo -v q tests/Tests.vbproj
     start fresh
     trap stop EXIT
-    mono "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" tests/bin/Tests.dll
+    status=0
+    mono "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" tests/bin/Tests.dll \
+      | tee "$run/xunit.log" || status=$?
+    sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\).*/\1 \2 \3/p' "$run/xunit.log" \
+      | awk '{ print $1 - $2 - $3 " passed, " $2 + $3 " failed" }'
+    exit $status
     ;;
   *) echo "usage: $0 start|stop|test"; exit 2 ;;
 esac
