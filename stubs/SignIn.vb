@@ -1,8 +1,6 @@
 ' STAND-IN: the larger medical-records program's sign-in, which this project does not hold.
 ' It checks no password: GET /SignIn.aspx?user=CODE stores CODE in Session("UserCode"), as the
 ' real sign-in does, and opens the Dental Ordering Master.
-Imports System.Web
-Imports System.Web.SessionState
 
 Public Class SignInStub
     Implements IHttpHandler, IRequiresSessionState

@@ -1,6 +1,3 @@
-Imports System.Net
-Imports Npgsql
-
 ''' <summary>Drives the running site (./run.sh test) as a browser does: sign-in, GET, postback with the form's fields.</summary>
 Public Class Browser
     Public Const Site As String = "http://127.0.0.1:8080/"

@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>The jobs of the Dental Ordering Master, driven over HTTP against the running site.</summary>
 Public Class PageTests
     Private Shared Function NewName(ByVal prefix As String) As String
@@ -12,9 +10,12 @@ Public Class PageTests
         Return Browser.Query("SELECT pd_code FROM dental_tooth WHERE pdc_desc = @p0", name).Rows(0)(0).ToString()
     End Function
 
-    Private Shared Function AddItemBySql(ByVal code As String, ByVal item As String, ByVal coords As String) As String
-        Return Browser.Query("INSERT INTO dental_item (pd_code, item, itemalias, status, coords) VALUES (@p0, @p1, 'al', 'Y', @p2) RETURNING pd_slno",
-                             Integer.Parse(code), item, coords).Rows(0)(0).ToString()
+    ''' <summary>Saves a tooth with the items Crown and Root and loads it into the page; returns its code.</summary>
+    Private Shared Function LoadToothWithItems(ByVal b As Browser, ByVal no As String) As String
+        Dim code As String = SaveTooth(b, NewName("Molar"), no, "1,1,9,9")
+        Browser.Query("INSERT INTO dental_item (pd_code, item, itemalias, status, coords) VALUES (@p0, 'Crown', 'al', 'Y', '2,2,3,3'), (@p0, 'Root', 'al', 'Y', '4,4,5,5')", Integer.Parse(code))
+        b.PostBack("btnDummy", "hdnToothDesc", code)
+        Return code
     End Function
 
     ''' <summary>The name prefix of the item grid's entry row (its footer).</summary>
@@ -117,10 +118,7 @@ Public Class PageTests
     <Fact>
     Public Sub LoadingAToothListsItsItemsAndCoordinates()
         Dim b As New Browser()
-        Dim code As String = SaveTooth(b, NewName("Molar"), "17", "1,1,9,9")
-        AddItemBySql(code, "Crown", "2,2,3,3")
-        AddItemBySql(code, "Root", "4,4,5,5")
-        b.PostBack("btnDummy", "hdnToothDesc", code)
+        Dim code As String = LoadToothWithItems(b, "17")
         Assert.Matches("Crown\s*</td>[\s\S]*Root\s*</td>", b.Html)
         Assert.Equal("1,1,9,9", b.Value("hidMstCoords"))
         Assert.Equal("1,1,9,9,2,2,3,3,4,4,5,5", b.Value("txtCoords"))
@@ -176,10 +174,7 @@ Public Class PageTests
     <Fact>
     Public Sub DeletingAnItemRemovesItAndHidesItsRow()
         Dim b As New Browser()
-        Dim code As String = SaveTooth(b, NewName("Molar"), "20", "1,1,2,2")
-        AddItemBySql(code, "Crown", "2,2,3,3")
-        AddItemBySql(code, "Root", "4,4,5,5")
-        b.PostBack("btnDummy", "hdnToothDesc", code)
+        Dim code As String = LoadToothWithItems(b, "20")
         b.PostBack("RptrDentDetailsEntry$ctl01$BtnCancel")
         Assert.Equal({"Root"}, Browser.Query("SELECT item FROM dental_item WHERE pd_code = @p0", Integer.Parse(code)).Rows.Cast(Of DataRow).Select(Function(r) r(0)))
         Assert.DoesNotContain("Crown", b.Html)
@@ -189,9 +184,7 @@ Public Class PageTests
     <Fact>
     Public Sub NewEmptiesTheItemGrid()
         Dim b As New Browser()
-        Dim code As String = SaveTooth(b, NewName("Molar"), "21", "1,1,2,2")
-        AddItemBySql(code, "Crown", "2,2,3,3")
-        b.PostBack("btnDummy", "hdnToothDesc", code)
+        LoadToothWithItems(b, "21")
         Assert.Contains("tblDentItems", b.Html)
         b.PostBack("AddTooth")
         Assert.DoesNotContain("tblDentItems", b.Html)

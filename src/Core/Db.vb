@@ -1,6 +1,3 @@
-Imports System.Configuration
-Imports Npgsql
-
 Namespace Cylaza.Sysatro.CAS.Core
     ''' <summary>Runs SQL against the site's PostgreSQL database (connection string "CAS" in web.config).</summary>
     Friend Class Db

@@ -1,5 +1,3 @@
-Imports Cylaza.Sysatro.CAS.Domain
-
 Namespace Cylaza.Sysatro.CAS.Core
     ''' <summary>Dental chart types, their teeth and the items of each tooth (tables of db/schema.sql).</summary>
     Public Class DentalOrderingBLL

@@ -1,8 +1,3 @@
-Imports System.IO
-Imports System.Web
-Imports System.Web.Hosting
-Imports System.Web.UI
-
 Namespace Cylaza.Sysatro.CAS.Core
     ''' <summary>Helpers shared by the program's pages.</summary>
     Public Class GenFunction

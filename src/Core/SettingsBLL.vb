@@ -1,5 +1,3 @@
-Imports Cylaza.Sysatro.CAS.Domain
-
 Namespace Cylaza.Sysatro.CAS.Core
     Public Class SettingsBLL
         ''' <summary>The hospital's settings row.</summary>
