@@ -22,7 +22,7 @@ database() { # $1 = fresh: drop the database first
   local psql="runuser -u postgres -- psql -q -v ON_ERROR_STOP=1"
   $psql -tc "SELECT 1 FROM pg_roles WHERE rolname = 'dental'" | grep -q 1 \
     || $psql -c "CREATE ROLE dental LOGIN PASSWORD 'dental'"
-  [ "${1:-}" = fresh ] && $psql -c "DROP DATABASE IF EXISTS dental"
+  [ "${1:-}" = fresh ] && $psql -c "DROP DATABASE IF EXISTS dental WITH (FORCE)"
   if ! $psql -tc "SELECT 1 FROM pg_database WHERE datname = 'dental'" | grep -q 1; then
     $psql -c "CREATE DATABASE dental OWNER dental"
     PGPASSWORD=dental psql -q -v ON_ERROR_STOP=1 -h 127.0.0.1 -U dental -d dental -f db/schema.sql
