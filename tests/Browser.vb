@@ -19,9 +19,9 @@ Public Class Browser
             If name IsNot Nothing AndAlso (type = "hidden" OrElse type = "text") Then form(name) = WebUtility.HtmlDecode(If(Attr(m.Value, "value"), ""))
         Next
         For Each m As Match In Regex.Matches(Html, "<select\b[^>]*name=""([^""]+)""[^>]*>(.*?)</select>", RegexOptions.Singleline)
-            Dim opt As Match = Regex.Match(m.Groups(2).Value, "<option (selected=""selected"" )?value=""([^""]*)""")
             Dim chosen As Match = Regex.Match(m.Groups(2).Value, "<option selected=""selected"" value=""([^""]*)""")
-            form(m.Groups(1).Value) = If(chosen.Success, chosen.Groups(1).Value, opt.Groups(2).Value)
+            If Not chosen.Success Then chosen = Regex.Match(m.Groups(2).Value, "<option value=""([^""]*)""")
+            form(m.Groups(1).Value) = chosen.Groups(1).Value
         Next
         Return form
     End Function
@@ -49,11 +49,6 @@ Public Class Browser
         Dim response As HttpResponseMessage = client.PostAsync(PagePath, content).Result
         Html = response.Content.ReadAsStringAsync().Result
         Assert.Equal(HttpStatusCode.OK, response.StatusCode)
-        Return Html
-    End Function
-
-    Public Function Open() As String
-        Html = client.GetStringAsync(PagePath).Result
         Return Html
     End Function
 

@@ -118,7 +118,7 @@ Public Class PageTests
     <Fact>
     Public Sub LoadingAToothListsItsItemsAndCoordinates()
         Dim b As New Browser()
-        Dim code As String = LoadToothWithItems(b, "17")
+        LoadToothWithItems(b, "17")
         Assert.Matches("Crown\s*</td>[\s\S]*Root\s*</td>", b.Html)
         Assert.Equal("1,1,9,9", b.Value("hidMstCoords"))
         Assert.Equal("1,1,9,9,2,2,3,3,4,4,5,5", b.Value("txtCoords"))
