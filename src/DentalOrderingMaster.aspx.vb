@@ -267,8 +267,8 @@ Partial Class EMR_DentalOrderingMaster
             objdto.PDCode = hdnToothDesc.Value
             objdto.RadType = opnDentType.SelectedItem.Value
             If objdal.InsertDentalOrders(objdto) Then
-                RunScript("ShowError('Info','Data Saved')")
-                RunScript("$(#btnRadDetSave).click();")
+                RunScript("ShowError('Info','Data Saved');")
+                RunScript("$('#btnRadDetSave').click();")
                 flag = 1
                 ImageRefresh()
                 Return True
@@ -279,6 +279,7 @@ Partial Class EMR_DentalOrderingMaster
         Catch ex As Exception
             _genFun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " _
                                                   + ex.Message + " Exception Path : " + System.Web.HttpContext.Current.Request.RawUrl(), ex, "", "")
+            RunScript("ShowError('Error','Error While Saving')")
         End Try
     End Function
     Protected Sub btnRadDetSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRadDetSave.Click
@@ -372,7 +373,7 @@ Partial Class EMR_DentalOrderingMaster
             Dim imgstring As String
             imgstring = "<map name='map1'>"
             imgstring = imgstring & "<area Organ='Head'  id='Head' shape='poly' value='100' "
-            imgstring = imgstring & " coords='" & paramData("Coords") & "'"
+            imgstring = imgstring & " coords='" & HttpUtility.HtmlEncode(paramData("Coords")) & "'"
             imgstring = imgstring & "  href='#' />"
             imgstring = imgstring & "</map> "
             Return imgstring
@@ -391,7 +392,7 @@ Partial Class EMR_DentalOrderingMaster
             txtFilenameStatus.Value = "1"
             If ImageUpload.HasFile Then
                 Dim imagetype As String
-                imagetype = Path.GetExtension(ImageUpload.FileName)
+                imagetype = Path.GetExtension(ImageUpload.FileName).ToLower()
                 If imagetype <> ".gif" And imagetype <> ".png" And imagetype <> ".jpg" And imagetype <> ".jpeg" And imagetype <> ".bmp" Then
                     RunScript("ShowError('Warning','Uploaded file type is not allowed');")
                     Exit Sub
@@ -433,11 +434,11 @@ Partial Class EMR_DentalOrderingMaster
             response.Close()
         Catch ex As WebException
             Dim response2 As FtpWebResponse = ex.Response
-            response2.Close()
-            If response2.StatusCode = FtpStatusCode.ActionNotTakenFileUnavailable Then
-                If InStr(response2.StatusDescription, "The system cannot find the path specified") > 0 Then
+            response2?.Close()
+            If response2?.StatusCode = FtpStatusCode.ActionNotTakenFileUnavailable Then
+                If InStr(response2.StatusDescription, "The system cannot find the path specified") > 0 AndAlso folder_name <> patientfolder Then
                     If FolderCreate(patientfolder, userName, pass, ftpPath, patientfolder) Then
-                        If FolderCreate(folder_name, userName, pass, ftpPath, patientfolder) Then
+                        If FolderCreate(folder_name, userName, pass, ftpPath, folder_name) Then
                             Return True
                         End If
                     Else
@@ -447,7 +448,7 @@ Partial Class EMR_DentalOrderingMaster
                     Return True
                 End If
             End If
-            response2.Close()
+            response2?.Close()
             Dim _genFun As New GenFunction
             _genFun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " _
                                                   + ex.Message + " Exception Path : " + System.Web.HttpContext.Current.Request.RawUrl(), ex, "", "")
@@ -473,10 +474,12 @@ Partial Class EMR_DentalOrderingMaster
                 Fs.Close()
             End Using
             request.ContentLength = bytes.Length
-            Dim requestStream As Stream = request.GetRequestStream
-            requestStream.Write(bytes, 0, bytes.Length)
-            requestStream.Close()
+            Using requestStream As Stream = request.GetRequestStream
+                requestStream.Write(bytes, 0, bytes.Length)
+                requestStream.Close()
+            End Using
             Dim response As FtpWebResponse = request.GetResponse()
+            response.Close()
             Return True
         Catch ex As WebException
             Dim response2 As FtpWebResponse = ex.Response
@@ -570,13 +573,13 @@ Partial Class EMR_DentalOrderingMaster
                         itemNo = CType(rptView.Items(j).FindControl("HdnToothNo"), HtmlControls.HtmlInputHidden).Value
                         itemStatus = CType(rptView.Items(j).FindControl("HdnStatus"), HtmlControls.HtmlInputHidden).Value
                         hdnToothDesc.Value = itmCd
-                        _genFun.RunScript(Me, "$('#txtToothDesc').val('" & itemDesc & "');", False)
-                        _genFun.RunScript(Me, "$('#hdnToothDesc').val(" & itmCd & ");", False)
-                        _genFun.RunScript(Me, "$('#txtToothNo').val(" & itemNo & ");", False)
-                        _genFun.RunScript(Me, "$('#optRadStatus').val(" & itemStatus & ");", False)
-                        _genFun.RunScript(Me, "$('option:selected', 'select[name='optRadStatus']').removeAttr('selected');", False)
-                        _genFun.RunScript(Me, "$('#optRadStatus').find('option[value=" & itemStatus & "]').attr('selected','selected');", False)
-                        _genFun.RunScript(Me, "InsertToothName('" & itemDesc & "','" & itmCd & "','" & itemNo & "');", False)
+                        _genFun.RunScript(Me, "$('#txtToothDesc').val('" & HttpUtility.JavaScriptStringEncode(itemDesc) & "');", False)
+                        _genFun.RunScript(Me, "$('#hdnToothDesc').val('" & HttpUtility.JavaScriptStringEncode(itmCd) & "');", False)
+                        _genFun.RunScript(Me, "$('#txtToothNo').val('" & HttpUtility.JavaScriptStringEncode(itemNo) & "');", False)
+                        _genFun.RunScript(Me, "$('#optRadStatus').val('" & HttpUtility.JavaScriptStringEncode(itemStatus) & "');", False)
+                        _genFun.RunScript(Me, "$('option:selected', 'select[name=optRadStatus]').removeAttr('selected');", False)
+                        _genFun.RunScript(Me, "$('#optRadStatus').find('option[value=" & HttpUtility.JavaScriptStringEncode(itemStatus) & "]').attr('selected','selected');", False)
+                        _genFun.RunScript(Me, "InsertToothName('" & HttpUtility.JavaScriptStringEncode(itemDesc) & "','" & HttpUtility.JavaScriptStringEncode(itmCd) & "','" & HttpUtility.JavaScriptStringEncode(itemNo) & "');", False)
                         Exit For
                     End If
                 Next

@@ -105,14 +105,16 @@ Public Class PageTests
     <Fact>
     Public Sub PickingAToothFromTheViewLoadsItIntoTheFields()
         Dim b As New Browser()
-        Dim name As String = NewName("Molar")
-        Dim code As String = SaveTooth(b, name, "16", "5,5,6,6")
-        b.PostBack("btnView", "opnDentType", "AD")
-        Dim row As String = Regex.Match(b.Html, "name=""(rptView\$ctl\d+\$)hdnPdCOde"" id=""[^""]*"" type=""hidden"" value=""" & code & """").Groups(1).Value
-        b.PostBack(row & "BtnEdit")
-        Assert.Contains("InsertToothName('" & name & "','" & code & "','16');", b.Html)
-        Assert.Contains("$('#txtToothDesc').val('" & name & "');", b.Html)
-        Assert.Equal(code, b.Value("hdnToothDesc"))
+        For Each name As String In {NewName("Molar"), NewName("Child's molar")}
+            Dim code As String = SaveTooth(b, name, "16", "5,5,6,6")
+            b.PostBack("btnView", "opnDentType", "AD")
+            Dim row As String = Regex.Match(b.Html, "name=""(rptView\$ctl\d+\$)hdnPdCOde"" id=""[^""]*"" type=""hidden"" value=""" & code & """").Groups(1).Value
+            b.PostBack(row & "BtnEdit")
+            Dim script As String = name.Replace("'", "\u0027")
+            Assert.Contains("InsertToothName('" & script & "','" & code & "','16');", b.Html)
+            Assert.Contains("$('#txtToothDesc').val('" & script & "');", b.Html)
+            Assert.Equal(code, b.Value("hdnToothDesc"))
+        Next
     End Sub
 
     <Fact>
@@ -142,10 +144,10 @@ Public Class PageTests
         Assert.Contains("ShowError('Warning','Item cannot be blank ')", b.Html)
         b.PostBack(f & "imgAdd", "txtCoords", "3,3", "hdnToothDesc", code, f & "txtItemDetails", "Crown", f & "txtItemAlias", "")
         Assert.Contains("ShowError('Warning','Alias cannot be blank ')", b.Html)
-        b.PostBack(f & "imgAdd", "txtCoords", "3,3", "hdnToothDesc", code, f & "txtItemDetails", "Crown", f & "txtItemAlias", "CR", f & "optItemStatus", "N")
-        Assert.Matches("Crown\s*</td>\s*<td[^>]*>\s*CR\s*</td>\s*<td>\s*\s*Inactive", b.Html)
+        b.PostBack(f & "imgAdd", "txtCoords", "3,3", "hdnToothDesc", code, f & "txtItemDetails", "Crown", f & "txtItemAlias", "Child's", f & "optItemStatus", "N")
+        Assert.Matches("Crown\s*</td>\s*<td[^>]*>\s*Child's\s*</td>\s*<td>\s*\s*Inactive", b.Html)
         Dim row As DataRow = Browser.Query("SELECT * FROM dental_item WHERE pd_code = @p0", Integer.Parse(code)).Rows.Cast(Of DataRow).Single()
-        Assert.Equal({"Crown", "CR", "N", "3,3", "TESTER"}, {row("item"), row("itemalias"), row("status"), row("coords"), row("updated_by")})
+        Assert.Equal({"Crown", "Child's", "N", "3,3", "TESTER"}, {row("item"), row("itemalias"), row("status"), row("coords"), row("updated_by")})
     End Sub
 
     <Fact>
